@@ -1,0 +1,63 @@
+Module Module1
+    Sub StartProcessing()
+        Dim bX As Boolean
+        Dim fn As String
+        ' Both engines are stopped and BassMOD is reinitialised on every call, so the previous
+        ' track never keeps playing.
+        Player.controls.stop()
+        Un4seen.BassMOD.BassMOD.BASSMOD_MusicStop()
+        Un4seen.BassMOD.BassMOD.BASSMOD_Free()
+        bX = Un4seen.BassMOD.BassMOD.BASSMOD_Init(-1, 44100, 0)
+        ' folderNames is indexed one past the list position.
+        Dim tIndex As Integer = Form1.lstFiles.SelectedIndex + 1
+        If tIndex < 0 OrElse tIndex >= Form1.folderNames.Length Then
+            MessageBox.Show("Invalid selection.")
+        Else
+            fn = Form1.folderNames(tIndex)
+            If My.Computer.FileSystem.FileExists(fn) = False Then
+                MessageBox.Show("File Not Found: " & fn)
+            Else
+                ' read in the module (mod/xm) file:
+                XmFileData = IO.File.ReadAllBytes(fn)
+                Form1.Cursor = Cursors.WaitCursor
+                Form1.ToolStripStatusLabel1.Text = ""
+                ' Lets the cleared label and wait cursor repaint before the file reads block the
+                ' UI thread.
+                System.Windows.Forms.Application.DoEvents()
+
+                Dim fi As New System.IO.FileInfo(fn)
+                Dim ex As String = fi.Extension.ToLower.TrimStart(CChar("."))
+                Dim fileLen As Long = fi.Length
+
+                ' read in the mod file:
+                Dim sx1 As String = IO.File.ReadAllText(fn)
+
+                ' Read in the mod file byte BYTEs:
+                Dim sx3() As Byte = IO.File.ReadAllBytes(fn)
+
+                If ex = "mid" Then
+
+                End If
+
+                Form1.ToolStripStatusLabel1.Text = String.Format("{0};  {1}", fn, fileLen)
+                Form1.Cursor = Cursors.Default
+
+                Player.URL = fn
+                Player.settings.volume = 25
+                Player.controls.play()
+
+                If ex <> "mid" Then Exit Sub
+                Form1.Button4.Enabled = True
+                Form1.Button5.Enabled = True
+                Un4seen.BassMOD.BassMOD.BASSMOD_MusicLoad(XmFileData, 0, XmFileData.Length, BASSMOD_CONSTANTS.BASS_MUSIC_CALCLEN Or BASSMOD_CONSTANTS.BASS_MUSIC_SURROUND Or BASSMOD_CONSTANTS.BASS_MUSIC_LOOP Or BASSMOD_CONSTANTS.BASS_MUSIC_RAMPS)
+                ' Byte length over 44100 frames of 4 bytes gives seconds: 1,764,000 bytes is 10.
+                Dim strTempTime As String = (Un4seen.BassMOD.BassMOD.BASSMOD_MusicGetLength(True) / 44100 / 4).ToString
+                Un4seen.BassMOD.BassMOD.BASSMOD_MusicPlay()
+
+            End If
+        End If
+
+
+    End Sub
+
+End Module
