@@ -163,8 +163,6 @@ Public Class Form1
             e.Cancel = True
         Else
             SaveSettings()
-
-            Application.Exit()
         End If
     End Sub
 
@@ -246,6 +244,8 @@ Public Class Form1
     End Sub
 
     Private Sub LoadFilesFromFolder(ByVal folderPath As String)
+        ' Only the outermost call starts and ends the scan; the recursive calls run inside it.
+        Dim isOuterCall As Boolean = Not isBusy
         Try
             Try
                 ProgressBar1.Visible = True
@@ -277,9 +277,11 @@ Public Class Form1
             End Try
 
         Finally
-            ProgressBar1.Visible = False
-            btnStop.Enabled = False
-            isBusy = False
+            If isOuterCall Then
+                ProgressBar1.Visible = False
+                btnStop.Enabled = False
+                isBusy = False
+            End If
         End Try
 
 
@@ -315,7 +317,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub lstFiles_DoubleClick(sender As Object, e As MouseEventArgs) Handles lstFiles.DoubleClick
+    Private Sub lstFiles_DoubleClick(sender As Object, e As MouseEventArgs) Handles lstFiles.MouseDoubleClick
         If lstFiles.Items.Count <> 0 Then
             If e.Button = Windows.Forms.MouseButtons.Left Then
                 ' The +1 matches the 1-based layout of folderNames. The file opens with the
