@@ -43,7 +43,7 @@ Public Class Form1
             System.Windows.Forms.Application.DoEvents()
             System.Threading.Thread.Sleep(500)
 
-            StartProcessing()
+            StartProcessing(filename)
             ToolStripStatusLabel1.Text = filename
 
             Me.UseWaitCursor = False

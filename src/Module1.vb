@@ -1,5 +1,5 @@
 Module Module1
-    Sub StartProcessing()
+    Sub StartProcessing(Optional ByVal chosenFile As String = Nothing)
         Dim bX As Boolean
         Dim fn As String
         ' Both engines are stopped and BassMOD is reinitialised on every call, so the previous
@@ -8,12 +8,13 @@ Module Module1
         Un4seen.BassMOD.BassMOD.BASSMOD_MusicStop()
         Un4seen.BassMOD.BassMOD.BASSMOD_Free()
         bX = Un4seen.BassMOD.BassMOD.BASSMOD_Init(-1, 44100, 0)
-        ' folderNames is indexed one past the list position.
+        ' A file chosen with Open is played as it is; else the list selection, which folderNames
+        ' indexes one past its position.
         Dim tIndex As Integer = Form1.lstFiles.SelectedIndex + 1
-        If tIndex < 0 OrElse tIndex >= Form1.folderNames.Length Then
+        If chosenFile Is Nothing AndAlso (tIndex < 0 OrElse tIndex >= Form1.folderNames.Length) Then
             MessageBox.Show("Invalid selection.")
         Else
-            fn = Form1.folderNames(tIndex)
+            fn = If(chosenFile, Form1.folderNames(tIndex))
             If My.Computer.FileSystem.FileExists(fn) = False Then
                 MessageBox.Show("File Not Found: " & fn)
             Else
