@@ -47,7 +47,10 @@ Module Module1
                 Player.settings.volume = 25
                 Player.controls.play()
 
-                If ex <> "mid" Then Exit Sub
+                ' Module files (the Open dialog's Music Module types) also go to BassMOD, and Stop,
+                ' Play, + and - then act on it.
+                isMod = {"it", "mod", "s3m", "xm"}.Contains(ex)
+                If Not isMod Then Exit Sub
                 Form1.Button4.Enabled = True
                 Form1.Button5.Enabled = True
                 Un4seen.BassMOD.BassMOD.BASSMOD_MusicLoad(XmFileData, 0, XmFileData.Length, BASSMOD_CONSTANTS.BASS_MUSIC_CALCLEN Or BASSMOD_CONSTANTS.BASS_MUSIC_SURROUND Or BASSMOD_CONSTANTS.BASS_MUSIC_LOOP Or BASSMOD_CONSTANTS.BASS_MUSIC_RAMPS)

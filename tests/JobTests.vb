@@ -54,21 +54,27 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub SelectingAnItemPlaysItsFileOnBothPlayers()
-        Dim first = Path.Combine(NewFolder("a.mid"), "a.mid")
-        Dim second = Path.Combine(NewFolder("b.mid"), "b.mid")
+    Public Sub SelectingAnItemPlaysItsFileAndAModuleAlsoOnBassMod()
+        Dim folder = NewFolder("a.mid", "b.mid", "c.xm")
+        Dim second = Path.Combine(folder, "b.mid")
+        Dim moduleFile = Path.Combine(folder, "c.xm")
         Run(Sub()
-                AddFile(first)
+                AddFile(Path.Combine(folder, "a.mid"))
                 AddFile(second)
-                Form1.Button4.Enabled = False
+                AddFile(moduleFile)
                 Form1.lstFiles.SelectedIndex = 1
                 Assert.Equal(second & ";  4", Form1.ToolStripStatusLabel1.Text)
                 Assert.Equal(second, Player.URL)
                 Assert.Equal(25, Player.settings.volume)
                 Assert.True(Player.controls.Playing)
+                Assert.Null(BassMOD.MusicData)
+                Form1.Button4.Enabled = False
+                Form1.lstFiles.SelectedIndex = 2
                 Assert.True(Form1.Button4.Enabled)
-                Assert.Equal(IO.File.ReadAllBytes(second), BassMOD.MusicData)
+                Assert.Equal(IO.File.ReadAllBytes(moduleFile), BassMOD.MusicData)
                 Assert.True(BassMOD.Playing)
+                Form1.Button2.PerformClick()
+                Assert.False(BassMOD.Playing)
             End Sub)
     End Sub
 

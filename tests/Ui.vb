@@ -8,7 +8,7 @@ Imports System.Threading
 ' Helpers that let a test use the program as a user does.
 Friend Module Ui
     ' Runs a test on a thread of its own, where My.Forms gives it a new default Form1, shown as the
-    ' program shows it.
+    ' program shows it; no module is playing when it begins, as at the program's start.
     Sub Run(test As Action)
         Dim failure As Exception = Nothing
         Dim worker As New Thread(Sub()
@@ -19,6 +19,7 @@ Friend Module Ui
                                          failure = ex
                                      Finally
                                          My.Forms.Form1 = Nothing
+                                         isMod = False
                                      End Try
                                  End Sub)
         worker.SetApartmentState(ApartmentState.STA)
