@@ -3,10 +3,10 @@ Imports Un4seen.BassMOD
 
 Public Class Form1
     Dim isBusy, isCancelled, isProcessed As Boolean
-    Dim dirName2, filter2 As String
+    Dim dirName, filter As String
 
-    Public folderNames() As String = {}
-    Public folderNames2() As String = {}
+    Public filePaths() As String = {}
+    Public fileFolders() As String = {}
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' Stops both players and restarts BassMOD output before another file is chosen.
@@ -56,7 +56,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Start2()
+    Private Sub PlaySelectedFile()
         If Not isBusy Then
             If lstFiles.Items.Count = 0 Then
                 MessageBox.Show("Please add files.", "Add files", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -80,9 +80,9 @@ Public Class Form1
         If Debugger.IsAttached Then
             Button2.Enabled = True
         End If
-        dirName2 = My.Settings.dirName
-        filter2 = My.Settings.filter
-        TextBox2.Text = filter2
+        dirName = My.Settings.dirName
+        filter = My.Settings.filter
+        TextBox2.Text = filter
 
         Me.ActiveControl = StatusStrip1
 
@@ -167,11 +167,11 @@ Public Class Form1
     End Sub
 
     Private Sub SaveSettings()
-        My.Settings.dirName = dirName2
+        My.Settings.dirName = dirName
         ' The filter is read from the text box at save time, so text typed but never used for a
         ' scan is still remembered.
-        filter2 = TextBox2.Text
-        My.Settings.filter = filter2
+        filter = TextBox2.Text
+        My.Settings.filter = filter
         My.Settings.Save()
     End Sub
 
@@ -189,24 +189,24 @@ Public Class Form1
         End If
     End Sub
 
-    Private Sub addFiles(ByVal TfileNames() As String)
+    Private Sub addFiles(ByVal fileNames() As String)
         ' Any exception ends the loop silently. Files added before the failure stay in the list.
         Try
             Dim i As Integer = lstFiles.Items.Count
-            For Each fileName_i In TfileNames
-                filename = fileName_i
+            For Each filePath In fileNames
+                filename = filePath
                 ' Skips a full path that is already listed. The comparison is exact and
                 ' case-sensitive.
-                If folderNames.Contains(filename) = Nothing Then
+                If filePaths.Contains(filename) = Nothing Then
                     Dim fileInfo As System.IO.FileInfo = New System.IO.FileInfo(filename)
                     ' Both path arrays are 1-based and slot 0 stays unused, so list item k maps to
                     ' index k + 1. With an empty list, i = 0, the arrays grow to length 2, and the
                     ' first path lands in slot 1.
-                    Array.Resize(folderNames, i + 2)
-                    Array.Resize(folderNames2, i + 2)
+                    Array.Resize(filePaths, i + 2)
+                    Array.Resize(fileFolders, i + 2)
 
-                    folderNames(i + 1) = filename
-                    folderNames2(i + 1) = fileInfo.DirectoryName
+                    filePaths(i + 1) = filename
+                    fileFolders(i + 1) = fileInfo.DirectoryName
                     lstFiles.Items.Add(fileInfo.Name)
                     i = i + 1
                 End If
@@ -222,8 +222,8 @@ Public Class Form1
                 If MessageBox.Show("Do you want to clear the list?", "Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     lstFiles.Items.Clear()
 
-                    folderNames = {}
-                    folderNames2 = {}
+                    filePaths = {}
+                    fileFolders = {}
                     ToolStripStatusLabel1.Text = ""
                 End If
             End If
@@ -233,11 +233,11 @@ Public Class Form1
     Private Sub btnFromfolder_Click(sender As Object, e As EventArgs) Handles btnFromfolder.Click
         If Not Me.isBusy Then
             With FolderBrowserDialog1
-                .SelectedPath = dirName2
+                .SelectedPath = dirName
 
                 If .ShowDialog() = DialogResult.OK Then
-                    dirName2 = .SelectedPath
-                    LoadFilesFromFolder(dirName2)
+                    dirName = .SelectedPath
+                    LoadFilesFromFolder(dirName)
                 End If
             End With
         End If
@@ -254,11 +254,11 @@ Public Class Form1
                 isCancelled = False
 
                 ' Get files from current directory
-                filter2 = TextBox2.Text
+                filter = TextBox2.Text
 
                 ' Only the top level of folderPath is matched here. Deeper folders are reached by
                 ' the recursion below.
-                addFiles(Directory.GetFiles(folderPath, filter2))
+                addFiles(Directory.GetFiles(folderPath, filter))
 
                 ' Recurse into subdirectories
                 Dim dir As String
@@ -317,12 +317,12 @@ Public Class Form1
 
     End Sub
 
-    Private Sub lstFiles_DoubleClick(sender As Object, e As MouseEventArgs) Handles lstFiles.MouseDoubleClick
+    Private Sub lstFiles_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles lstFiles.MouseDoubleClick
         If lstFiles.Items.Count <> 0 Then
             If e.Button = Windows.Forms.MouseButtons.Left Then
-                ' The +1 matches the 1-based layout of folderNames. The file opens with the
+                ' The +1 matches the 1-based layout of filePaths. The file opens with the
                 ' program Windows associates with it.
-                Dim filePath As String = folderNames(lstFiles.SelectedIndex + 1)
+                Dim filePath As String = filePaths(lstFiles.SelectedIndex + 1)
                 Process.Start(filePath)
             End If
         End If
@@ -335,15 +335,15 @@ Public Class Form1
             If nIndex < lstFiles.Items.Count Then
                 ' The tooltip is set only when the folder changes, so moving within one item does
                 ' not reset it on every mouse move.
-                If ToolTip1.GetToolTip(lstFiles) <> folderNames2(nIndex + 1) Then
-                    ToolTip1.SetToolTip(lstFiles, folderNames2(nIndex + 1))
+                If ToolTip1.GetToolTip(lstFiles) <> fileFolders(nIndex + 1) Then
+                    ToolTip1.SetToolTip(lstFiles, fileFolders(nIndex + 1))
                 End If
             End If
         End If
     End Sub
 
     Private Sub lstFiles_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstFiles.SelectedIndexChanged
-        Start2()
+        PlaySelectedFile()
     End Sub
 
 

@@ -8,13 +8,13 @@ Module Module1
         Un4seen.BassMOD.BassMOD.BASSMOD_MusicStop()
         Un4seen.BassMOD.BassMOD.BASSMOD_Free()
         bX = Un4seen.BassMOD.BassMOD.BASSMOD_Init(-1, 44100, 0)
-        ' A file chosen with Open is played as it is; else the list selection, which folderNames
+        ' A file chosen with Open is played as it is; else the list selection, which filePaths
         ' indexes one past its position.
         Dim tIndex As Integer = Form1.lstFiles.SelectedIndex + 1
-        If chosenFile Is Nothing AndAlso (tIndex < 0 OrElse tIndex >= Form1.folderNames.Length) Then
+        If chosenFile Is Nothing AndAlso (tIndex < 0 OrElse tIndex >= Form1.filePaths.Length) Then
             MessageBox.Show("Invalid selection.")
         Else
-            fn = If(chosenFile, Form1.folderNames(tIndex))
+            fn = If(chosenFile, Form1.filePaths(tIndex))
             If My.Computer.FileSystem.FileExists(fn) = False Then
                 MessageBox.Show("File Not Found: " & fn)
             Else
@@ -27,7 +27,7 @@ Module Module1
                 System.Windows.Forms.Application.DoEvents()
 
                 Dim fi As New System.IO.FileInfo(fn)
-                Dim ex As String = fi.Extension.ToLower.TrimStart(CChar("."))
+                Dim extension As String = fi.Extension.ToLower.TrimStart(CChar("."))
                 Dim fileLen As Long = fi.Length
 
                 ' read in the mod file:
@@ -36,7 +36,7 @@ Module Module1
                 ' Read in the mod file byte BYTEs:
                 Dim sx3() As Byte = IO.File.ReadAllBytes(fn)
 
-                If ex = "mid" Then
+                If extension = "mid" Then
 
                 End If
 
@@ -49,7 +49,7 @@ Module Module1
 
                 ' Module files (the Open dialog's Music Module types) also go to BassMOD, and Stop,
                 ' Play, + and - then act on it.
-                isMod = {"it", "mod", "s3m", "xm"}.Contains(ex)
+                isMod = {"it", "mod", "s3m", "xm"}.Contains(extension)
                 If Not isMod Then Exit Sub
                 Form1.Button4.Enabled = True
                 Form1.Button5.Enabled = True

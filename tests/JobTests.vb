@@ -20,8 +20,8 @@ Public Class JobTests
                 AddFile(file)
                 AddFile(file)
                 Assert.Equal({"a.mid"}, Form1.lstFiles.Items.Cast(Of String)())
-                Assert.Equal({Nothing, file}, Form1.folderNames)
-                Assert.Equal({Nothing, folder}, Form1.folderNames2)
+                Assert.Equal({Nothing, file}, Form1.filePaths)
+                Assert.Equal({Nothing, folder}, Form1.fileFolders)
             End Sub)
     End Sub
 
@@ -113,8 +113,8 @@ Public Class JobTests
                 Assert.Equal(1, Form1.lstFiles.Items.Count)
                 Answer("Yes", AddressOf Form1.btnClearfiles.PerformClick)
                 Assert.Empty(Form1.lstFiles.Items)
-                Assert.Empty(Form1.folderNames)
-                Assert.Empty(Form1.folderNames2)
+                Assert.Empty(Form1.filePaths)
+                Assert.Empty(Form1.fileFolders)
                 Assert.Equal("", Form1.ToolStripStatusLabel1.Text)
             End Sub)
     End Sub
