@@ -13,7 +13,7 @@ Public Class Form1
         Player.controls.stop()
         BassMOD.BASSMOD_MusicStop()
         BassMOD.BASSMOD_Free()
-        Dim Ok As Boolean = BassMOD.BASSMOD_Init(-1, 44100, 0)
+        BassMOD.BASSMOD_Init(-1, 44100, 0)
 
         OpenFileDialog1.FileName = ""
         OpenFileDialog1.Filter = "All files|*.*"
@@ -24,7 +24,7 @@ Public Class Form1
         OpenFileDialog1.Filter += "|Creative Voice|*.voc"
         OpenFileDialog1.Filter += "|Wave Sound|*.wav"
 
-        If OpenFileDialog1.ShowDialog() <> vbCancel Then
+        If OpenFileDialog1.ShowDialog() <> DialogResult.Cancel Then
             Me.ActiveControl = StatusStrip1
             Button1.Enabled = False
             filename = OpenFileDialog1.FileName
@@ -197,7 +197,7 @@ Public Class Form1
                 filename = filePath
                 ' Skips a full path that is already listed. The comparison is exact and
                 ' case-sensitive.
-                If filePaths.Contains(filename) = Nothing Then
+                If Not filePaths.Contains(filename) Then
                     Dim fileInfo As System.IO.FileInfo = New System.IO.FileInfo(filename)
                     ' Both path arrays are 1-based and slot 0 stays unused, so list item k maps to
                     ' index k + 1. With an empty list, i = 0, the arrays grow to length 2, and the

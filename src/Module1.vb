@@ -1,13 +1,12 @@
 Module Module1
     Sub StartProcessing(Optional ByVal chosenFile As String = Nothing)
-        Dim bX As Boolean
         Dim fn As String
         ' Both engines are stopped and BassMOD is reinitialised on every call, so the previous
         ' track never keeps playing.
         Player.controls.stop()
         Un4seen.BassMOD.BassMOD.BASSMOD_MusicStop()
         Un4seen.BassMOD.BassMOD.BASSMOD_Free()
-        bX = Un4seen.BassMOD.BassMOD.BASSMOD_Init(-1, 44100, 0)
+        Un4seen.BassMOD.BassMOD.BASSMOD_Init(-1, 44100, 0)
         ' A file chosen with Open is played as it is; else the list selection, which filePaths
         ' indexes one past its position.
         Dim tIndex As Integer = Form1.lstFiles.SelectedIndex + 1
@@ -22,23 +21,12 @@ Module Module1
                 XmFileData = IO.File.ReadAllBytes(fn)
                 Form1.Cursor = Cursors.WaitCursor
                 Form1.ToolStripStatusLabel1.Text = ""
-                ' Lets the cleared label and wait cursor repaint before the file reads block the
-                ' UI thread.
+                ' Lets the cleared label and wait cursor repaint.
                 System.Windows.Forms.Application.DoEvents()
 
                 Dim fi As New System.IO.FileInfo(fn)
-                Dim extension As String = fi.Extension.ToLower.TrimStart(CChar("."))
+                Dim extension As String = fi.Extension.ToLower.TrimStart("."c)
                 Dim fileLen As Long = fi.Length
-
-                ' read in the mod file:
-                Dim sx1 As String = IO.File.ReadAllText(fn)
-
-                ' Read in the mod file byte BYTEs:
-                Dim sx3() As Byte = IO.File.ReadAllBytes(fn)
-
-                If extension = "mid" Then
-
-                End If
 
                 Form1.ToolStripStatusLabel1.Text = String.Format("{0};  {1}", fn, fileLen)
                 Form1.Cursor = Cursors.Default
@@ -54,8 +42,6 @@ Module Module1
                 Form1.Button4.Enabled = True
                 Form1.Button5.Enabled = True
                 Un4seen.BassMOD.BassMOD.BASSMOD_MusicLoad(XmFileData, 0, XmFileData.Length, BASSMOD_CONSTANTS.BASS_MUSIC_CALCLEN Or BASSMOD_CONSTANTS.BASS_MUSIC_SURROUND Or BASSMOD_CONSTANTS.BASS_MUSIC_LOOP Or BASSMOD_CONSTANTS.BASS_MUSIC_RAMPS)
-                ' Byte length over 44100 frames of 4 bytes gives seconds: 1,764,000 bytes is 10.
-                Dim strTempTime As String = (Un4seen.BassMOD.BassMOD.BASSMOD_MusicGetLength(True) / 44100 / 4).ToString
                 Un4seen.BassMOD.BassMOD.BASSMOD_MusicPlay()
 
             End If

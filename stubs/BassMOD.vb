@@ -49,11 +49,6 @@ Namespace Un4seen.BassMOD
             Return MusicData IsNot Nothing
         End Function
 
-        ' Nothing is rendered, so the length in bytes is not known: -1, the library's error value.
-        Public Shared Function BASSMOD_MusicGetLength(playlen As Boolean) As Long
-            Return -1
-        End Function
-
         Public Shared Function BASSMOD_SetVolume(value As Integer) As Boolean
             volume = value
             Console.WriteLine("BassMOD volume: " & value)
